@@ -13,6 +13,8 @@ Module EbayCode
     Private ruName As String
     Private signInURL As String
     Private sess As String
+    ' The site chosen in Form1's site list; every call sends it in its header.
+    Public globalSiteID As Integer
 
     Private localCatTree As XmlDocument = Nothing
 
@@ -103,7 +105,7 @@ Module EbayCode
             Else
                 Console.WriteLine(e.Message)
             End If
-            Return False
+            Return ""
         End Try
 
         Dim streamReader As StreamReader = New StreamReader(requestStream)
@@ -162,7 +164,7 @@ Module EbayCode
             Else
                 Console.WriteLine(e.Message)
             End If
-            Return False
+            Return ""
         End Try
 
         Dim streamReader As StreamReader = New StreamReader(requestStream)

@@ -52,6 +52,8 @@ Partial Class Form1
         Me.OptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.FXRatesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.EmailAddressToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ShowValuesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditOptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.HelpTopicsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator
@@ -300,7 +302,7 @@ Partial Class Form1
         '
         'OptionsToolStripMenuItem
         '
-        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FXRatesToolStripMenuItem, Me.EmailAddressToolStripMenuItem})
+        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FXRatesToolStripMenuItem, Me.EmailAddressToolStripMenuItem, Me.ShowValuesToolStripMenuItem, Me.EditOptionsToolStripMenuItem})
         Me.OptionsToolStripMenuItem.Name = "OptionsToolStripMenuItem"
         Me.OptionsToolStripMenuItem.Size = New System.Drawing.Size(56, 20)
         Me.OptionsToolStripMenuItem.Text = "Options"
@@ -316,6 +318,18 @@ Partial Class Form1
         Me.EmailAddressToolStripMenuItem.Name = "EmailAddressToolStripMenuItem"
         Me.EmailAddressToolStripMenuItem.Size = New System.Drawing.Size(151, 22)
         Me.EmailAddressToolStripMenuItem.Text = "Email Address"
+        '
+        'ShowValuesToolStripMenuItem
+        '
+        Me.ShowValuesToolStripMenuItem.Name = "ShowValuesToolStripMenuItem"
+        Me.ShowValuesToolStripMenuItem.Size = New System.Drawing.Size(151, 22)
+        Me.ShowValuesToolStripMenuItem.Text = "Show Values"
+        '
+        'EditOptionsToolStripMenuItem
+        '
+        Me.EditOptionsToolStripMenuItem.Name = "EditOptionsToolStripMenuItem"
+        Me.EditOptionsToolStripMenuItem.Size = New System.Drawing.Size(151, 22)
+        Me.EditOptionsToolStripMenuItem.Text = "Edit Options"
         '
         'HelpToolStripMenuItem
         '
@@ -500,5 +514,7 @@ Partial Class Form1
     Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FXRatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EmailAddressToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowValuesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditOptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

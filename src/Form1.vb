@@ -7,7 +7,6 @@ Public Class Form1
 
     Dim dv As DataView
     Dim origData As DataTable
-    Dim globalSiteID As Integer
 
     Dim hacker1 As Boolean
     Dim hacker2 As Boolean
@@ -147,9 +146,10 @@ Public Class Form1
         Dim newBaseAmount As Decimal
         Dim sglFXForm As frmSingleFXRate
 
-        ' ReadNode consumes the whole FeedbackDetail element and moves the reader past it, so the
-        ' next ReadToFollowing starts searching after that element.
-        While xmlReader.ReadToFollowing("FeedbackDetail")
+        ' ReadNode consumes the whole FeedbackDetail element and leaves the reader on the node after
+        ' it. Pages are appended with nothing between them, so that node can already be the next
+        ' FeedbackDetail: it is read as it stands, and only otherwise does ReadToFollowing search on.
+        While (xmlReader.NodeType = XmlNodeType.Element AndAlso xmlReader.Name = "FeedbackDetail") OrElse xmlReader.ReadToFollowing("FeedbackDetail")
             ' Create a new Feedback detail node
             currentNode = xmlDataDoc.ReadNode(xmlReader)
 
@@ -407,14 +407,14 @@ Public Class Form1
         counter = 0
         Dim eayTotals As Double = 0
         ' The rows come in totalDollars descending order. Each row is coloured and added to
-        ' eayTotals before the 20% test. With 10 rows, rows 1 to 3 are coloured and summed,
-        ' because row 3 is the first to exceed 2.
+        ' eayTotals before the 20% test. With 10 rows, rows 1 and 2 are coloured and summed,
+        ' because row 2 is the first to reach 2; at least one row always is.
         For Each row As DataGridViewRow In ResultsDataGrid.Rows
             eayTotals = eayTotals + row.Cells("totalDollars").Value
 
             counter = counter + 1
             row.DefaultCellStyle.BackColor = Color.LightGreen
-            If counter > ResultsDataGrid.Rows.Count * 0.2 Then
+            If counter >= ResultsDataGrid.Rows.Count * 0.2 Then
                 GoTo Line2
             End If
 
@@ -547,11 +547,11 @@ Line2:
         AboutBox1.ShowDialog()
     End Sub
 
-    Private Sub EditOptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditOptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditOptionsToolStripMenuItem.Click
         OptionsForm.ShowDialog()
     End Sub
 
-    Private Sub ShowValuesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowValuesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowValuesToolStripMenuItem.Click
         frmDebug.ShowDialog()
     End Sub
 

@@ -1,5 +1,7 @@
 Public Class frmFXRates
 
+    Dim FX As FXRates
+
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         For Each r As DataGridViewRow In FXRatesDataGridView.Rows
             ' Both cells empty means the grid's blank new row, so it is skipped.
