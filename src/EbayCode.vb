@@ -401,6 +401,18 @@ Module EbayCode
     End Function
 
 
+    ''' <summary>
+    ''' Hands a web page to the system's browser. Mono cannot start an address by itself, so there
+    ''' the address goes to xdg-open.
+    ''' </summary>
+    Public Sub OpenWebPage(ByVal url As String)
+        Try
+            System.Diagnostics.Process.Start(url)
+        Catch ex As System.ComponentModel.Win32Exception
+            System.Diagnostics.Process.Start("xdg-open", url)
+        End Try
+    End Sub
+
     Public Function GetAppPath() As String
         Dim sAppPath As String
         sAppPath = System.Reflection.Assembly.GetExecutingAssembly.Location

@@ -686,7 +686,7 @@ Line2:
     End Sub
 
     Private Sub HelpTopicsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpTopicsToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.sales-research.example/help.html")
+        EbayCode.OpenWebPage("http://www.sales-research.example/help.html")
     End Sub
 
 

@@ -5,7 +5,7 @@ Public Class frmEbayWizard
     ''' </summary>
     Private Sub btnSignIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSignIn.Click
         Dim strSignInURL As String = EbayCode.GetSessionID()
-        If strSignInURL <> "" Then System.Diagnostics.Process.Start(strSignInURL)
+        If strSignInURL <> "" Then EbayCode.OpenWebPage(strSignInURL)
     End Sub
 
     ''' <summary>

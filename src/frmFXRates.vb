@@ -30,15 +30,18 @@ Public Class frmFXRates
 
         Next
 
-        ' Reached only when every row passed; the first bad cell stops the save.
+        ' Reached only when every row passed; the first bad cell stops the save. The row being
+        ' edited or added is ended first, so that it is saved too.
+        FXRatesBindingSource.EndEdit()
         FX.SaveFXRates()
         Me.Close()
     End Sub
 
     Private Sub frmFXRates_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FX = New FXRates
-        FXRatesBindingSource.DataSource = FX.Rates
-        FXRatesDataGridView.DataSource = FXRatesBindingSource
+        ' Mono's grid fills only the columns that name their property when it is bound, so it is
+        ' unbound while they are rebuilt and bound to the rates after.
+        FXRatesDataGridView.DataSource = Nothing
 
         ' Columns are rebuilt so index 0 is CCY and 1 is RATE; btnSave_Click reads cells by those
         ' indexes.
@@ -47,6 +50,8 @@ Public Class frmFXRates
         FXRatesDataGridView.Columns.Add("RATE", "Exchange Rate")
         FXRatesDataGridView.Columns("CCY").DataPropertyName = "CCY"
         FXRatesDataGridView.Columns("RATE").DataPropertyName = "RATE"
+        FXRatesBindingSource.DataSource = FX.Rates
+        FXRatesDataGridView.DataSource = FXRatesBindingSource
 
     End Sub
 

@@ -79,7 +79,7 @@ Public Module UI
                                                                                             Try
                                                                                                 answer(top)
                                                                                             Catch ex As Exception
-                                                                                                failure = ex
+                                                                                                If failure Is Nothing Then failure = ex
                                                                                                 top.Close()
                                                                                             End Try
                                                                                         End Sub))
@@ -88,7 +88,7 @@ Public Module UI
                            Try
                                action()
                            Catch ex As Exception
-                               failure = ex
+                               If failure Is Nothing Then failure = ex
                            End Try
                            timer.Dispose()
                        End Sub))
