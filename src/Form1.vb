@@ -557,8 +557,9 @@ Line2:
 
     Private Sub ExportToCSVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToCSVToolStripMenuItem.Click
 
-        ' Before any search, row 0 is a placeholder row whose Nothing value compares equal to "".
-        If ResultsDataGrid.Rows(0).Cells(0).Value = "" Then
+        ' Before any search, row 0 is a placeholder row whose Nothing value compares equal to "";
+        ' after a search that failed, the grid can have no rows at all.
+        If ResultsDataGrid.Rows.Count = 0 OrElse ResultsDataGrid.Rows(0).Cells(0).Value = "" Then
             MsgBox("There are not any results to export", MsgBoxStyle.Exclamation)
             Exit Sub
         End If

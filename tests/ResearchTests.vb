@@ -153,5 +153,12 @@ Public Class ResearchTests
                    Assert.Equal("File NOT Saved", Program.Forms.Form1.ToolStripStatusLabel1.Text)
                End Sub, saveAs(Path.Combine(UI.Folder, New String("x"c, 300) & ".csv")))
         Assert.StartsWith("Unexpected Error | An Unexpected Error Has Occured Trying TO Save The CSV File", UI.Dialogs.Last())
+
+        ' A research that fails after one that worked leaves the grid with no rows at all.
+        UI.Run(Sub()
+                   UI.Research("nobody_here")
+                   Program.Forms.Form1.ExportToCSVToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.Equal({"ERROR | The user id nobody_here does not exist", "AuctionSpy | There are not any results to export"}, UI.Dialogs)
     End Sub
 End Class
