@@ -116,10 +116,11 @@ Module EbayCode
         Dim xmlRoot As XmlNode = responseDoc("FetchTokenResponse")
         Dim callResult As String = xmlRoot("Ack").InnerText
 
-        If xmlRoot("Errors") IsNot Nothing Or callResult <> "Success" Then
-            Dim firstError = xmlRoot("Errors")("ErrorCode").InnerText
-            Dim atype = xmlRoot("Errors")("ShortMessage").InnerText
-            Dim alongType = xmlRoot("Errors")("LongMessage").InnerText
+        ' A Warning still carries the result, and a failure need not say why.
+        If callResult <> "Success" And callResult <> "Warning" Then
+            Dim firstError = xmlRoot("Errors")?("ErrorCode")?.InnerText
+            Dim atype = xmlRoot("Errors")?("ShortMessage")?.InnerText
+            Dim alongType = xmlRoot("Errors")?("LongMessage")?.InnerText
             Debug.Print(firstError & " ERROR: " & atype)
             Debug.Print(alongType & vbLf)
             MessageBox.Show("An Unexpected Error Has Occured(2)" + ControlChars.CrLf + "Error: " + firstError & " " & alongType, "Unexpected Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -174,10 +175,11 @@ Module EbayCode
 
         Dim xmlRoot As XmlNode = responseDoc("GetSessionIDResponse")
         Dim callResult As String = xmlRoot("Ack").InnerText
-        If xmlRoot("Errors") IsNot Nothing Or callResult <> "Success" Then
-            Dim firstError = xmlRoot("Errors")("ErrorCode").InnerText
-            Dim atype = xmlRoot("Errors")("ShortMessage").InnerText
-            Dim alongType = xmlRoot("Errors")("LongMessage").InnerText
+        ' A Warning still carries the result, and a failure need not say why.
+        If callResult <> "Success" And callResult <> "Warning" Then
+            Dim firstError = xmlRoot("Errors")?("ErrorCode")?.InnerText
+            Dim atype = xmlRoot("Errors")?("ShortMessage")?.InnerText
+            Dim alongType = xmlRoot("Errors")?("LongMessage")?.InnerText
             Debug.Print(firstError & " ERROR: " & atype)
             Debug.Print(alongType & vbLf)
             MessageBox.Show("An Unexpected Error Has Occured(3)" + ControlChars.CrLf + "Error: " + firstError & " " & alongType, "Unexpected Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -291,8 +293,8 @@ Module EbayCode
             requestStream.Close()
 
             Dim xmlRoot As XmlNode = responseDoc("GetFeedbackResponse")
-            ' Any Errors element ends the run here, whatever its severity.
-            If xmlRoot("Errors") IsNot Nothing Then
+            ' An Errors element ends the run here, unless the call went through with a Warning.
+            If xmlRoot("Errors") IsNot Nothing AndAlso xmlRoot("Ack").InnerText <> "Warning" Then
                 Dim firstError = xmlRoot("Errors")("ErrorCode").InnerText
                 Dim atype = xmlRoot("Errors")("ShortMessage").InnerText
                 Dim alongType = xmlRoot("Errors")("LongMessage").InnerText

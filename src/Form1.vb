@@ -187,7 +187,8 @@ Public Class Form1
 
                     'while we are at it, lets convet teh amount into USD at this stage
                     Try
-                        newBaseAmount = Decimal.Parse(itemPriceNode.InnerText)
+                        ' eBay writes its prices with a decimal point, whatever the user's culture.
+                        newBaseAmount = Decimal.Parse(itemPriceNode.InnerText, Globalization.CultureInfo.InvariantCulture)
                         newBaseAmount = Decimal.Multiply(newBaseAmount, fxRates.m_FXList.Item(strCcy))
                     Catch ex As Exception
                         ' A price that fails to parse or convert becomes 0. The row still counts
@@ -602,7 +603,7 @@ Line2:
             numdata = origData.Columns.Count - 1
             'firstly export ghte column names
             For Each dcol As DataColumn In origData.Columns
-                outfile.Write(dcol.ColumnName & ",")
+                outfile.Write(dcol.ColumnName & If(dcol.Ordinal = numdata, "", ","))
             Next
             outfile.WriteLine()
 

@@ -13,6 +13,9 @@ Public Module EbayStub
     ' Session ID to whether the user has signed in on its page.
     Private ReadOnly sessions As New Dictionary(Of String, Boolean)
     Private ReadOnly tokens As New HashSet(Of String)
+    ' A warning that every call that goes through then carries, with Ack Warning, as eBay adds one
+    ' to a call that still has its result. Only a test sets it; Nothing gives plain Success.
+    Public Warning As String
 
     Public Sub Main(ByVal args() As String)
         If args.Length <> 1 Then
@@ -163,13 +166,21 @@ Public Module EbayStub
         Return found(0).InnerText
     End Function
 
-    Private Function Reply(ByVal callName As String, ByVal content As String) As String
+    Private Function Reply(ByVal callName As String, ByVal content As String, Optional ByVal ack As String = "Success") As String
+        If ack = "Success" AndAlso Warning IsNot Nothing Then
+            ack = "Warning"
+            content = Errors("1", Warning, "Warning") & content
+        End If
         Return "<?xml version=""1.0"" encoding=""utf-8""?><" & callName & "Response xmlns=""" & Ns & """><Timestamp>" & _
-            Date.UtcNow.ToString("o") & "</Timestamp><Ack>Success</Ack>" & content & "</" & callName & "Response>"
+            Date.UtcNow.ToString("o") & "</Timestamp><Ack>" & ack & "</Ack>" & content & "</" & callName & "Response>"
     End Function
 
     Private Function Failure(ByVal callName As String, ByVal code As String, ByVal message As String) As String
-        Return Reply(callName, "<Errors><ShortMessage>" & System.Security.SecurityElement.Escape(message) & "</ShortMessage><LongMessage>" & _
-            System.Security.SecurityElement.Escape(message) & "</LongMessage><ErrorCode>" & code & "</ErrorCode><SeverityCode>Error</SeverityCode></Errors>").Replace("<Ack>Success</Ack>", "<Ack>Failure</Ack>")
+        Return Reply(callName, Errors(code, message, "Error"), "Failure")
+    End Function
+
+    Private Function Errors(ByVal code As String, ByVal message As String, ByVal severity As String) As String
+        Return "<Errors><ShortMessage>" & System.Security.SecurityElement.Escape(message) & "</ShortMessage><LongMessage>" & _
+            System.Security.SecurityElement.Escape(message) & "</LongMessage><ErrorCode>" & code & "</ErrorCode><SeverityCode>" & severity & "</SeverityCode></Errors>"
     End Function
 End Module

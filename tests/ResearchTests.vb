@@ -36,6 +36,17 @@ Public Class ResearchTests
                    UI.Pump(5500)
                    Assert.Equal("", main.ToolStripStatusLabel1.Text)
                End Sub)
+
+        ' eBay's prices have a decimal point whatever the culture that the program runs under.
+        UI.Run(Sub()
+                   Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                   Try
+                       Assert.Equal("667,82", ResearchSample().lblTotalSales.Text)
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = culture
+                   End Try
+               End Sub)
     End Sub
 
     <Fact>
