@@ -119,11 +119,11 @@ Module EbayCode
         ' A Warning still carries the result, and a failure need not say why.
         If callResult <> "Success" And callResult <> "Warning" Then
             Dim firstError = xmlRoot("Errors")?("ErrorCode")?.InnerText
-            Dim atype = xmlRoot("Errors")?("ShortMessage")?.InnerText
-            Dim alongType = xmlRoot("Errors")?("LongMessage")?.InnerText
-            Debug.Print(firstError & " ERROR: " & atype)
-            Debug.Print(alongType & vbLf)
-            MessageBox.Show("An Unexpected Error Has Occured(2)" + ControlChars.CrLf + "Error: " + firstError & " " & alongType, "Unexpected Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Dim shortMessage = xmlRoot("Errors")?("ShortMessage")?.InnerText
+            Dim longMessage = xmlRoot("Errors")?("LongMessage")?.InnerText
+            Debug.Print(firstError & " ERROR: " & shortMessage)
+            Debug.Print(longMessage & vbLf)
+            MessageBox.Show("An Unexpected Error Has Occured(2)" + ControlChars.CrLf + "Error: " + firstError & " " & longMessage, "Unexpected Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             responseStr = ""
         Else
             ' The error branch returns an empty string instead of a token.
@@ -178,11 +178,11 @@ Module EbayCode
         ' A Warning still carries the result, and a failure need not say why.
         If callResult <> "Success" And callResult <> "Warning" Then
             Dim firstError = xmlRoot("Errors")?("ErrorCode")?.InnerText
-            Dim atype = xmlRoot("Errors")?("ShortMessage")?.InnerText
-            Dim alongType = xmlRoot("Errors")?("LongMessage")?.InnerText
-            Debug.Print(firstError & " ERROR: " & atype)
-            Debug.Print(alongType & vbLf)
-            MessageBox.Show("An Unexpected Error Has Occured(3)" + ControlChars.CrLf + "Error: " + firstError & " " & alongType, "Unexpected Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Dim shortMessage = xmlRoot("Errors")?("ShortMessage")?.InnerText
+            Dim longMessage = xmlRoot("Errors")?("LongMessage")?.InnerText
+            Debug.Print(firstError & " ERROR: " & shortMessage)
+            Debug.Print(longMessage & vbLf)
+            MessageBox.Show("An Unexpected Error Has Occured(3)" + ControlChars.CrLf + "Error: " + firstError & " " & longMessage, "Unexpected Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             responseStr = ""
         Else
             ' Stored at module level for the later FetchToken request.
@@ -296,10 +296,10 @@ Module EbayCode
             ' An Errors element ends the run here, unless the call went through with a Warning.
             If xmlRoot("Errors") IsNot Nothing AndAlso xmlRoot("Ack").InnerText <> "Warning" Then
                 Dim firstError = xmlRoot("Errors")("ErrorCode").InnerText
-                Dim atype = xmlRoot("Errors")("ShortMessage").InnerText
-                Dim alongType = xmlRoot("Errors")("LongMessage").InnerText
-                Debug.Print(firstError & " ERROR: " & atype)
-                Debug.Print(alongType & vbLf)
+                Dim shortMessage = xmlRoot("Errors")("ShortMessage").InnerText
+                Dim longMessage = xmlRoot("Errors")("LongMessage").InnerText
+                Debug.Print(firstError & " ERROR: " & shortMessage)
+                Debug.Print(longMessage & vbLf)
                 ' Error code 21 is reported as an unknown user ID.
                 If firstError = "21" Then
                     Dim strErrMsg As String = "The user id " & EbayID & " does not exist"
@@ -313,7 +313,7 @@ Module EbayCode
                     MessageBox.Show("An Unexpected Error Has Occured Connecting to Ebay (127) - Please Try Again" + ControlChars.CrLf + "Error: ", "Unexpected Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return False
                 Else
-                    MessageBox.Show("An Unexpected Error Has Occured(1)" + ControlChars.CrLf + "Error: " + firstError & " " & alongType, "Unexpected Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("An Unexpected Error Has Occured(1)" + ControlChars.CrLf + "Error: " + firstError & " " & longMessage, "Unexpected Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return False
                 End If
             End If

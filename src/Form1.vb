@@ -74,7 +74,7 @@ Public Class Form1
 
         End If
 
-        Dim intReturnVal As Boolean
+        Dim gotFeedback As Boolean
         Dim strFilename As String
 
         'check ebay ID has been entered 
@@ -92,11 +92,11 @@ Public Class Form1
         '''''
         strFilename = strDataPath & "GetFeedbackResults.xml"
         Debug.Print("About to do call:" & Now)
-        intReturnVal = EbayCode.MainGetFeedback(txtEbayID.Text, strFilename)
+        gotFeedback = EbayCode.MainGetFeedback(txtEbayID.Text, strFilename)
 
         ' A False result from MainGetFeedback ends the run with the status cleared and the button
         ' enabled again.
-        If Not intReturnVal Then
+        If Not gotFeedback Then
             ToolStripStatusLabel1.Text = ""
             Button1.Enabled = True
             Exit Sub
@@ -406,12 +406,12 @@ Public Class Form1
         '******
         'then fill in summary data
         counter = 0
-        Dim eayTotals As Double = 0
+        Dim paretoTotals As Double = 0
         ' The rows come in totalDollars descending order. Each row is coloured and added to
-        ' eayTotals before the 20% test. With 10 rows, rows 1 and 2 are coloured and summed,
+        ' paretoTotals before the 20% test. With 10 rows, rows 1 and 2 are coloured and summed,
         ' because row 2 is the first to reach 2; at least one row always is.
         For Each row As DataGridViewRow In ResultsDataGrid.Rows
-            eayTotals = eayTotals + row.Cells("totalDollars").Value
+            paretoTotals = paretoTotals + row.Cells("totalDollars").Value
 
             counter = counter + 1
             row.DefaultCellStyle.BackColor = Color.LightGreen
@@ -436,7 +436,7 @@ Line2:
         lblEstTotalSales.Text = Format(totalDollarsOverall, "###,###,###.00")
 
         ' This shows only the sum of the highlighted rows.
-        lblPerato.Text = Format(eayTotals, "###,###,###.00")
+        lblPerato.Text = Format(paretoTotals, "###,###,###.00")
         lblUniqueItems.Text = ResultsDataGrid.Rows.Count.ToString
 
         'Now we want ot select the first row
