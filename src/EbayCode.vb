@@ -80,8 +80,7 @@ Module EbayCode
         fetchTokenDoc("FetchTokenRequest")("SessionID").InnerText = sess
 
         Dim requestStr = fetchTokenDoc.InnerXml
-        Dim encoding As System.Text.UTF8Encoding = New System.Text.UTF8Encoding()
-        Dim byteCount As Integer = encoding.GetByteCount(requestStr)
+        Dim byteCount As Integer = System.Text.Encoding.UTF8.GetByteCount(requestStr)
         ' The buffer is sized by the UTF-8 byte count, not the character count, so non-ASCII text
         ' in IDs or tokens still fits. ContentLength is then set from this same length.
         Dim bytes(byteCount - 1) As Byte
@@ -144,8 +143,7 @@ Module EbayCode
         sessionIDDoc("GetSessionIDRequest")("RuName").InnerText = ruName
 
         Dim requestStr As String = sessionIDDoc.InnerXml
-        Dim encoding As System.Text.UTF8Encoding = New System.Text.UTF8Encoding()
-        Dim byteCount As Integer = encoding.GetByteCount(requestStr)
+        Dim byteCount As Integer = System.Text.Encoding.UTF8.GetByteCount(requestStr)
         Dim bytes(byteCount - 1) As Byte
         System.Text.Encoding.UTF8.GetBytes(requestStr, 0, requestStr.Length, bytes, 0)
         Dim requestSend As HttpWebRequest = GetHttpRequestWithHeaders(bytes.Length, "GetSessionID")
@@ -260,8 +258,7 @@ Module EbayCode
             requestDoc("GetFeedbackRequest")("Pagination")("PageNumber").InnerText = PageCount
 
             Dim requestStr = requestDoc.InnerXml
-            Dim encoding As System.Text.UTF8Encoding = New System.Text.UTF8Encoding()
-            Dim byteCount As Integer = encoding.GetByteCount(requestStr)
+            Dim byteCount As Integer = System.Text.Encoding.UTF8.GetByteCount(requestStr)
             Dim bytes(byteCount - 1) As Byte
             System.Text.Encoding.UTF8.GetBytes(requestStr, 0, requestStr.Length, bytes, 0)
             Dim requestSend As HttpWebRequest = GetHttpRequestWithHeaders(bytes.Length, "GetFeedback")

@@ -256,7 +256,7 @@ Public Class Form1
         End If
 
         System.Diagnostics.Debug.WriteLine("Number of rows in dataset are: " & myObjectSet.Tables(0).Rows.Count.ToString)
-        Dim myObjecttable As New DataTable("results")
+        Dim myObjecttable As DataTable
         ' Tables(0) is taken as the detail rows. origData keeps this unfiltered table for the CSV
         ' export.
         myObjecttable = myObjectSet.Tables(0)
